@@ -1,0 +1,70 @@
+' Test helpers: the local FTP server that .ci/run starts (FTP_TEST_PORT, FTP_TEST_ROOT), and a
+' driver that answers the messages and dialogs a click opens: under Mono they are Forms in
+' Application.OpenForms, found by a timer that ticks in their modal loop.
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Module Ui
+    Public ReadOnly Site As String = "ftp://127.0.0.1:" & Environment.GetEnvironmentVariable("FTP_TEST_PORT") & "/"
+    Public ReadOnly SiteRoot As String = Environment.GetEnvironmentVariable("FTP_TEST_ROOT")
+
+    ' Clicks the button; each new dialog gets the next answer, each message is read and closed.
+    Function Click(button As Button, ParamArray answers() As Action(Of Form)) As String()
+        Dim pending As New Queue(Of Action(Of Form))(answers)
+        Dim messages As New List(Of String)
+        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible))
+        Using ticker As New Timer With {.Interval = 100}
+            AddHandler ticker.Tick,
+                Sub()
+                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Visible AndAlso seen.Add(o)).ToArray()
+                        Dim text = Field(f, "msgbox_text")
+                        If text IsNot Nothing Then messages.Add(CStr(text))
+                        If text Is Nothing AndAlso pending.Count > 0 Then pending.Dequeue()(f) Else f.Close()
+                    Next
+                End Sub
+            ticker.Start()
+            button.PerformClick()
+        End Using
+        Return messages.ToArray()
+    End Function
+
+    ' Fills in Mono's Open File dialog and clicks Open.
+    Function ChooseFile(path As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim dialog = Field(f, "owner")
+                   CType(Field(dialog, "fileNameComboBox"), ComboBox).Text = path
+                   CType(Field(dialog, "openSaveButton"), Button).PerformClick()
+               End Sub
+    End Function
+
+    ' Fills in Mono's folder dialog and clicks OK.
+    Function ChooseFolder(path As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim dialog = CType(Field(f, "owner"), FolderBrowserDialog)
+                   dialog.SelectedPath = path
+                   CType(Field(dialog, "okButton"), Button).PerformClick()
+               End Sub
+    End Function
+
+    Function Field(target As Object, name As String) As Object
+        Dim type = target.GetType()
+        Do While type IsNot Nothing
+            Dim found = type.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic)
+            If found IsNot Nothing Then Return found.GetValue(target)
+            type = type.BaseType
+        Loop
+        Return Nothing
+    End Function
+
+    ' The main window, shown and connected to the local server with the launcher's user.
+    Function ConnectedMain() As FTPUpDownMain
+        Dim main As New FTPUpDownMain()
+        main.Show()
+        main.TxtUFTPPath.Text = Site
+        main.TxtUsername.Text = "ftpuser"
+        main.TXTpwd.Text = "ftppass"
+        Assert.Equal({"You are connected to FTP Server"}, Click(main.Button1))
+        Return main
+    End Function
+End Module
