@@ -37,7 +37,7 @@ Public Class FTPUpDownMain
         If Open.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             fp = Open.FileName        'getting the entire address of the file
             TxtPath.Text = fp
-            ' Name without its folder; it becomes the remote file name.
+            ' Name without its folder; the upload checks that a file was chosen.
             PvS_FileName = Open.SafeFileName          'only filename
 
         End If
@@ -58,8 +58,7 @@ Public Class FTPUpDownMain
         End If
 
 
-        ' Checks the path in the box, but the remote name still comes from the dialog, so editing
-        ' the box after choosing a file uploads under the old name.
+        ' Checks the path in the box; its file name becomes the remote file name.
         If System.IO.File.Exists(TxtPath.Text) = False Then
             MessageBox.Show("Selected file doesn't exists") 'Warns the user
             Return
@@ -67,7 +66,7 @@ Public Class FTPUpDownMain
 
         'Create FTP Request.
         Dim request As FtpWebRequest
-        request = DirectCast(WebRequest.Create(TxtUFTPPath.Text & PvS_FileName), FtpWebRequest)
+        request = DirectCast(WebRequest.Create(TxtUFTPPath.Text & Path.GetFileName(TxtPath.Text)), FtpWebRequest)
 
         'Set Credentials.
         request.Credentials = credientials
