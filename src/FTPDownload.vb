@@ -14,9 +14,8 @@ Public Class FTPDownload
     End Sub
 
     Private Sub Btn_Download_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Download.Click
-        ' PvCS_FoldName is set only when a folder is picked with Btn_Dir; text typed into
-        ' TxtDownloadPath is not used here.
-        Dim LocalFileName As String = PvCS_FoldName + "\" + TxtDownFileName.Text
+        ' The folder typed or handed into TxtDownloadPath, or picked with Btn_Dir.
+        Dim LocalFileName As String = TxtDownloadPath.Text + "\" + TxtDownFileName.Text
         Dim FTPFilePath As String = "/" + TxtDownFileName.Text
         Dim FTPFolderName As String = TxtFTPSite.Text
         Dim FTPUriPath As String = FTPFolderName + FTPFilePath
@@ -46,5 +45,6 @@ Public Class FTPDownload
             End Using
             response.Close()
         End Using
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 End Class

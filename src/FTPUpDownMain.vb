@@ -134,23 +134,18 @@ Public Class FTPUpDownMain
     End Sub
     Private Sub Btn_Download_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Download.Click
 
-        WebBrowser1.Document.ActiveElement.InnerText = "hello"
-        Dim Data1 As String = Me.WebBrowser1.Document.All.GetElementsByName("q").Item(0).GetAttribute("value").ToString
-        MsgBox(Data1)
-        Dim intCount As Integer = WebBrowser1.Document.All.Count
         Dim ele As HtmlElement
-        ele = WebBrowser1.Document.ActiveElement
         If ele IsNot Nothing Then
             Dim lin As String = ele.GetAttribute("href")
         End If
         Dim counter As Integer = 0
-        Dim values = WebBrowser1.Document.All(counter).Name
 
-        Dim Source = WebBrowser1.DocumentText.ToString().ToLower()
-        Dim mystring As String = WebBrowser1.Document.Body.InnerHtml
-
-        'Read bytes from selected file.
-        Dim bytes() As Byte = File.ReadAllBytes(TxtPath.Text)
+        ' The download runs in FTPDownload, handed this window's FTP path and folder.
+        FTPDownload.TxtFTPSite.Text = TxtUFTPPath.Text
+        FTPDownload.TxtDownloadPath.Text = TxtDownloadPath.Text
+        If FTPDownload.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+            Return
+        End If
 
         MessageBox.Show("Selected File Downloaded Succefully from FTP Site")
         WebBrowser2.Url = New Uri(TxtDownloadPath.Text)

@@ -10,18 +10,24 @@ Friend Module Ui
     Public ReadOnly SiteRoot As String = Environment.GetEnvironmentVariable("FTP_TEST_ROOT")
 
     ' Clicks the button; each new dialog gets the next answer, each message is read and closed.
+    ' A window still open after 30 s is closed, so that a test fails instead of hanging.
     Function Click(button As Button, ParamArray answers() As Action(Of Form)) As String()
         Dim pending As New Queue(Of Action(Of Form))(answers)
         Dim messages As New List(Of String)
-        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible))
+        Dim before = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToArray()
+        Dim seen As New HashSet(Of Form)(before)
+        Dim clock = Stopwatch.StartNew()
         Using ticker As New Timer With {.Interval = 100}
             AddHandler ticker.Tick,
                 Sub()
+                    ticker.Stop()
+                    If clock.Elapsed.TotalSeconds > 30 Then seen.ExceptWith(seen.Except(before).ToArray())
                     For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Visible AndAlso seen.Add(o)).ToArray()
                         Dim text = Field(f, "msgbox_text")
                         If text IsNot Nothing Then messages.Add(CStr(text))
                         If text Is Nothing AndAlso pending.Count > 0 Then pending.Dequeue()(f) Else f.Close()
                     Next
+                    ticker.Start()
                 End Sub
             ticker.Start()
             button.PerformClick()

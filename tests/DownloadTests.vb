@@ -1,0 +1,62 @@
+Public Class DownloadTests
+
+    ' A file of the server's, holding CR, LF and zero bytes, and an empty local folder.
+    Private Shared Function ServerFileAndFolder(ByRef folder As String) As String
+        Dim sample = UploadTests.Sample("down-" & Path.GetRandomFileName(), 2)
+        File.Copy(sample, Path.Combine(SiteRoot, Path.GetFileName(sample)))
+        folder = Path.GetDirectoryName(UploadTests.Sample("folder", 0))
+        File.Delete(Path.Combine(folder, "folder"))
+        Return Path.GetFileName(sample)
+    End Function
+
+    ' Answers FTPDownload: names the remote file and clicks its "Download From FTP".
+    Private Shared Function Download(name As String, ByVal handed As List(Of String)) As Action(Of Form)
+        Return Sub(f)
+                   Dim window = CType(f, FTPDownload)
+                   handed.AddRange({window.TxtFTPSite.Text, window.TxtDownloadPath.Text})
+                   window.TxtDownFileName.Text = name
+                   window.Btn_Download.PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Sub Download_FromTheMainWindowCopiesTheServersBytesIntoItsFolder()
+        Dim folder As String = Nothing
+        Dim name = ServerFileAndFolder(folder)
+        Dim handed As New List(Of String)
+        Using main = ConnectedMain()
+            main.TxtDownloadPath.Text = folder
+            Assert.Equal({"Selected File Downloaded Succefully from FTP Site"}, Click(main.Btn_Download, Download(name, handed)))
+            Assert.Equal({Site, folder}, handed)
+            Assert.False(Application.OpenForms.OfType(Of FTPDownload)().Any(Function(f) f.Visible))
+        End Using
+        Assert.Equal(File.ReadAllBytes(Path.Combine(SiteRoot, name)), File.ReadAllBytes(Path.Combine(folder, name)))
+    End Sub
+
+    <Fact>
+    Sub Download_WindowClosedWithoutADownloadGivesNoMessage()
+        Using main = ConnectedMain()
+            Assert.Empty(Click(main.Btn_Download, Sub(f) f.Close()))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub Download_LandsInTheFolderChosenWithEitherWindowsFolderDialog()
+        Dim mainFolder As String = Nothing, downloadFolder As String = Nothing
+        Dim name = ServerFileAndFolder(mainFolder)
+        ServerFileAndFolder(downloadFolder)
+        Using main = ConnectedMain()
+            Click(main.Btn_Dir, ChooseFolder(mainFolder))
+            Assert.Equal(mainFolder, main.TxtDownloadPath.Text)
+            Click(main.Btn_Download, Download(name, New List(Of String)))
+            Assert.True(File.Exists(Path.Combine(mainFolder, name)))
+
+            Click(main.Btn_Download,
+                  Sub(f)
+                      Click(CType(f, FTPDownload).Btn_Dir, ChooseFolder(downloadFolder))
+                      Download(name, New List(Of String))(f)
+                  End Sub)
+        End Using
+        Assert.Equal(File.ReadAllBytes(Path.Combine(SiteRoot, name)), File.ReadAllBytes(Path.Combine(downloadFolder, name)))
+    End Sub
+End Class
