@@ -1,16 +1,14 @@
 Public Class DownloadTests
 
-    ' A file of the server's, holding CR, LF and zero bytes, and an empty local folder.
-    Private Shared Function ServerFileAndFolder(ByRef folder As String) As String
-        Dim sample = UploadTests.Sample("down-" & Path.GetRandomFileName(), 2)
-        File.Copy(sample, Path.Combine(SiteRoot, Path.GetFileName(sample)))
-        folder = Path.GetDirectoryName(UploadTests.Sample("folder", 0))
-        File.Delete(Path.Combine(folder, "folder"))
-        Return Path.GetFileName(sample)
+    ' The name of a new file on the server, holding CR, LF and zero bytes.
+    Private Shared Function ServerFile() As String
+        Dim local = Sample("down-" & Path.GetRandomFileName(), 2)
+        File.Copy(local, Path.Combine(SiteRoot, Path.GetFileName(local)))
+        Return Path.GetFileName(local)
     End Function
 
     ' Answers FTPDownload: names the remote file and clicks its "Download From FTP".
-    Private Shared Function Download(name As String, ByVal handed As List(Of String)) As Action(Of Form)
+    Private Shared Function Download(name As String, handed As List(Of String)) As Action(Of Form)
         Return Sub(f)
                    Dim window = CType(f, FTPDownload)
                    handed.AddRange({window.TxtFTPSite.Text, window.TxtDownloadPath.Text})
@@ -21,8 +19,8 @@ Public Class DownloadTests
 
     <Fact>
     Sub Download_FromTheMainWindowCopiesTheServersBytesIntoItsFolder()
-        Dim folder As String = Nothing
-        Dim name = ServerFileAndFolder(folder)
+        Dim name = ServerFile()
+        Dim folder = NewFolder()
         Dim handed As New List(Of String)
         Using main = ConnectedMain()
             main.TxtDownloadPath.Text = folder
@@ -42,9 +40,8 @@ Public Class DownloadTests
 
     <Fact>
     Sub Download_LandsInTheFolderChosenWithEitherWindowsFolderDialog()
-        Dim mainFolder As String = Nothing, downloadFolder As String = Nothing
-        Dim name = ServerFileAndFolder(mainFolder)
-        ServerFileAndFolder(downloadFolder)
+        Dim name = ServerFile()
+        Dim mainFolder = NewFolder(), downloadFolder = NewFolder()
         Using main = ConnectedMain()
             Click(main.Btn_Dir, ChooseFolder(mainFolder))
             Assert.Equal(mainFolder, main.TxtDownloadPath.Text)

@@ -49,12 +49,7 @@ Public Class StartAndConnectTests
 
     <Fact>
     Sub Connect_StoresTheTrimmedSignInAndEnablesBothGroups()
-        Using main As New FTPUpDownMain()
-            main.Show()
-            main.TxtUFTPPath.Text = Site
-            main.TxtUsername.Text = " ftpuser "
-            main.TXTpwd.Text = "ftppass "
-            Assert.Equal({"You are connected to FTP Server"}, Click(main.Button1))
+        Using main = ConnectedMain(" ftpuser ", "ftppass ")
             Assert.True(main.GroupBox1.Enabled AndAlso main.GroupBox2.Enabled)
             Assert.Equal("ftpuser", main.credientials.UserName)
             Assert.Equal("ftppass", main.credientials.Password)

@@ -63,13 +63,24 @@ Friend Module Ui
         Return Nothing
     End Function
 
+    Function NewFolder() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    End Function
+
+    ' A file of a few KB in a folder of its own, holding CR, LF and zero bytes.
+    Function Sample(name As String, seed As Integer) As String
+        Dim file = Path.Combine(NewFolder(), name)
+        IO.File.WriteAllBytes(file, Enumerable.Range(seed, 3000).Select(Function(i) CByte({13, 10, 0, i Mod 256}(i Mod 4))).ToArray())
+        Return file
+    End Function
+
     ' The main window, shown and connected to the local server with the launcher's user.
-    Function ConnectedMain() As FTPUpDownMain
+    Function ConnectedMain(Optional user As String = "ftpuser", Optional password As String = "ftppass") As FTPUpDownMain
         Dim main As New FTPUpDownMain()
         main.Show()
         main.TxtUFTPPath.Text = Site
-        main.TxtUsername.Text = "ftpuser"
-        main.TXTpwd.Text = "ftppass"
+        main.TxtUsername.Text = user
+        main.TXTpwd.Text = password
         Assert.Equal({"You are connected to FTP Server"}, Click(main.Button1))
         Return main
     End Function

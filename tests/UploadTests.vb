@@ -1,14 +1,5 @@
 Public Class UploadTests
 
-    ' A file of a few KB in a folder of its own, holding CR, LF and zero bytes.
-    Friend Shared Function Sample(name As String, seed As Integer) As String
-        Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(folder)
-        Dim file = Path.Combine(folder, name)
-        IO.File.WriteAllBytes(file, Enumerable.Range(seed, 3000).Select(Function(i) CByte({13, 10, 0, i Mod 256}(i Mod 4))).ToArray())
-        Return file
-    End Function
-
     ' The bytes the server holds under that name, once its upload has ended.
     Private Shared Function OnServer(name As String, length As Integer) As Byte()
         Dim file = Path.Combine(SiteRoot, name)
