@@ -77,31 +77,32 @@ Public Class FTPUpDownMain
         Dim bytes() As Byte = File.ReadAllBytes(TxtPath.Text)
 
         'Send bytes.
-        Dim requestStrem As Stream = request.GetRequestStream()
+        Using requestStrem As Stream = request.GetRequestStream()
 
-        ' Steps through the file in 1024-byte chunks; for 2500 bytes the offsets are 0, 1024 and
-        ' 2048, and the writes are 1024, 1024 and 452 bytes.
-        For counter As Integer = 0 To bytes.Length Step 1024
+            ' Steps through the file in 1024-byte chunks; for 2500 bytes the offsets are 0, 1024 and
+            ' 2048, and the writes are 1024, 1024 and 452 bytes.
+            For counter As Integer = 0 To bytes.Length Step 1024
 
-            ' Scales the offset to the bar's range; with Maximum 100, offset 1024 of 2500 bytes
-            ' gives 40.96, stored as 41.
-            Me.ProgressBar1.Value = ((counter * Me.ProgressBar1.Maximum) / bytes.Length)
+                ' Scales the offset to the bar's range; with Maximum 100, offset 1024 of 2500 bytes
+                ' gives 40.96, stored as 41. An empty file divides by 1 and stays at 0.
+                Me.ProgressBar1.Value = ((CLng(counter) * Me.ProgressBar1.Maximum) / Math.Max(bytes.Length, 1))
 
-            ' The last chunk takes only what is left, so the write never runs past the end of the
-            ' array.
-            Dim number As Double = bytes.Length - counter
-            If (number > 1024) Then
+                ' The last chunk takes only what is left, so the write never runs past the end of the
+                ' array.
+                Dim number As Double = bytes.Length - counter
+                If (number > 1024) Then
 
-                number = 1024
+                    number = 1024
 
-            End If
-            requestStrem.Write(bytes, counter, number)
-            Me.ProgressBar1.Value = Me.ProgressBar1.Maximum
+                End If
+                requestStrem.Write(bytes, counter, number)
+                Me.ProgressBar1.Value = Me.ProgressBar1.Maximum
 
-        Next
-        'Close opened and created streams.
-        requestStrem.Close()
-        requestStrem.Dispose()
+            Next
+            'Close opened and created streams.
+            requestStrem.Close()
+            requestStrem.Dispose()
+        End Using
 
         'Show successfull upload message to user.
         MsgBox("File uploaded to FTP", MsgBoxStyle.OkOnly, "Upload Complete")
@@ -148,7 +149,7 @@ Public Class FTPUpDownMain
         End If
 
         MessageBox.Show("Selected File Downloaded Succefully from FTP Site")
-        WebBrowser2.Url = New Uri(TxtDownloadPath.Text)
+        WebBrowser2.Url = New Uri(FTPDownload.TxtDownloadPath.Text)
 
     End Sub
 
@@ -219,11 +220,11 @@ Public Class FTPUpDownMain
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        Dim webResponse As HttpWebResponse
+        Dim webResponse As WebResponse
 
         Try
 
-            Dim webRequest As HttpWebRequest = WebRequest.Create(TxtUFTPPath.Text)
+            Dim webRequest As WebRequest = WebRequest.Create(TxtUFTPPath.Text)
             webResponse = webRequest.GetResponse()
 
         Catch ex As Exception
@@ -254,11 +255,13 @@ Public Class FTPUpDownMain
             ' read bytes from stream
             Dim data(4095) As Byte
             Dim readBytes As Integer = webResponse.GetResponseStream().Read(data, 0, 4096)
+            If readBytes = 0 Then Exit While
 
             ' update total read bytes
             totalBytesRead += readBytes
 
-            Dim percentage As Int16 = CShort((totalBytesRead * 100) / fileSize)
+            ' ContentLength is -1 when the server does not tell the size.
+            Dim percentage As Int16 = If(fileSize > 0, CShort((CLng(totalBytesRead) * 100) / fileSize), -1)
 
             ' calculate download rate
             sw.Stop()

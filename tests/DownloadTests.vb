@@ -43,17 +43,38 @@ Public Class DownloadTests
         Dim name = ServerFile()
         Dim mainFolder = NewFolder(), downloadFolder = NewFolder()
         Using main = ConnectedMain()
-            Click(main.Btn_Dir, ChooseFolder(mainFolder))
-            Assert.Equal(mainFolder, main.TxtDownloadPath.Text)
-            Click(main.Btn_Download, Download(name, New List(Of String)))
-            Assert.True(File.Exists(Path.Combine(mainFolder, name)))
-
+            main.TxtDownloadPath.Text = ""
             Click(main.Btn_Download,
                   Sub(f)
                       Click(CType(f, FTPDownload).Btn_Dir, ChooseFolder(downloadFolder))
                       Download(name, New List(Of String))(f)
                   End Sub)
+            Assert.Equal(File.ReadAllBytes(Path.Combine(SiteRoot, name)), File.ReadAllBytes(Path.Combine(downloadFolder, name)))
+
+            Click(main.Btn_Dir, ChooseFolder(mainFolder))
+            Assert.Equal(mainFolder, main.TxtDownloadPath.Text)
+            Click(main.Btn_Download, Download(name, New List(Of String)))
+            Assert.True(File.Exists(Path.Combine(mainFolder, name)))
         End Using
-        Assert.Equal(File.ReadAllBytes(Path.Combine(SiteRoot, name)), File.ReadAllBytes(Path.Combine(downloadFolder, name)))
+    End Sub
+
+    <Fact>
+    Sub Download_BackgroundWorkerReadsTheServerFileToItsEnd()
+        Dim name = ServerFile()
+        Dim failure As Exception = New TimeoutException()
+        Using main = ConnectedMain(), start As New Button()
+            main.TxtUFTPPath.Text = Site & name
+            AddHandler main.BackgroundWorker1.RunWorkerCompleted, Sub(s, e) failure = e.Error
+            AddHandler start.Click,
+                Sub()
+                    main.BackgroundWorker1.RunWorkerAsync()
+                    Dim clock = Stopwatch.StartNew()
+                    Do While main.BackgroundWorker1.IsBusy AndAlso clock.Elapsed.TotalSeconds < 30
+                        Application.DoEvents()
+                    Loop
+                End Sub
+            Assert.Equal({"You are connected to FTP Server"}, Click(start))
+        End Using
+        Assert.Null(failure)
     End Sub
 End Class

@@ -36,6 +36,19 @@ Public Class UploadTests
     End Sub
 
     <Fact>
+    Sub Upload_SendsAnEmptyFileAndOneOverTwentyOneMegabytes()
+        For Each length In {0, 22 * 1024 * 1024}
+            Dim local = Path.Combine(NewFolder(), "size-" & Path.GetRandomFileName())
+            File.WriteAllBytes(local, New Byte(length - 1) {})
+            Using main = ConnectedMain()
+                Click(main.Btn_SelectFile, ChooseFile(local))
+                Assert.Equal({"File uploaded to FTP"}, Click(main.Button2))
+            End Using
+            Assert.Equal(length, OnServer(Path.GetFileName(local), length).Length)
+        Next
+    End Sub
+
+    <Fact>
     Sub Upload_SendsNothingWithoutAChosenFileOrForAMissingOne()
         Dim local = Sample("refused-" & Path.GetRandomFileName(), 0)
         Using main = ConnectedMain()
