@@ -9,7 +9,6 @@ Public Class FTPDownload
         If FBD_New.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             TxtDownloadPath.Text = FBD_New.SelectedPath
             PvCS_FoldName = TxtDownloadPath.Text
-            Dim Folder As Environment.SpecialFolder = FBD_New.RootFolder
         End If
     End Sub
 

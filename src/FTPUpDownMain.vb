@@ -27,7 +27,6 @@ Public Class FTPUpDownMain
         Dim Open As System.Windows.Forms.OpenFileDialog
         Open = New System.Windows.Forms.OpenFileDialog
 
-        Dim fp As String       'to store the entire address of the file that is to be opened
         Open.Title = "Open File Dialog"  ' the title of the opend dialogbox 
         Open.InitialDirectory = "C:\"  ' the initail directory
         Open.Filter = "All files (*.*)|*.*|All files (*.*)|*.*" 'the filetypes
@@ -35,8 +34,7 @@ Public Class FTPUpDownMain
         Open.FilterIndex = 2
         Open.RestoreDirectory = True
         If Open.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            fp = Open.FileName        'getting the entire address of the file
-            TxtPath.Text = fp
+            TxtPath.Text = Open.FileName        'getting the entire address of the file
             ' Name without its folder; the upload checks that a file was chosen.
             PvS_FileName = Open.SafeFileName          'only filename
 
@@ -127,19 +125,9 @@ Public Class FTPUpDownMain
             TxtDownloadPath.Text = FB.SelectedPath
 
             PvCS_FoldName = TxtDownloadPath.Text 'can be manippulated furthe to use as string
-
-            Dim F As System.Environment.SpecialFolder
-
-            F = FB.RootFolder
         End If
     End Sub
     Private Sub Btn_Download_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Download.Click
-
-        Dim ele As HtmlElement
-        If ele IsNot Nothing Then
-            Dim lin As String = ele.GetAttribute("href")
-        End If
-        Dim counter As Integer = 0
 
         ' The download runs in FTPDownload, handed this window's FTP path and folder.
         FTPDownload.TxtFTPSite.Text = TxtUFTPPath.Text
