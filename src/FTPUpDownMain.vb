@@ -242,7 +242,7 @@ Public Class FTPUpDownMain
 
             ' read bytes from stream
             Dim data(4095) As Byte
-            Dim readBytes As Integer = webResponse.GetResponseStream().Read(data, 0, 4096)
+            Dim readBytes As Integer = webResponse.GetResponseStream().Read(data, 0, data.Length)
             If readBytes = 0 Then Exit While
 
             ' update total read bytes
